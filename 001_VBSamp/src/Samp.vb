@@ -13,12 +13,12 @@ Public Class Samp
         Dim ListSize As Byte
 
         'Is there any board connected to the PC?        
-        ListSize = GetComPort(0, 0)
+        ListSize = rsportui.GetComPort(0, 0)
         If (ListSize <> 0) Then 'Yes
             ' Fill combo1 with supported list of COM ports
             ComPortList = New String(" "c, ListSize)
             ReDim ComPortByte(ListValue)
-            GetComPort(ComPortList, ListSize)
+            rsportui.GetComPort(ComPortList, ListSize)
             ' Each character's code is a port number; ASCII keeps only codes 0 to 127, and higher
             ' ones become 63.
             ComPortByte = System.Text.ASCIIEncoding.ASCII.GetBytes(ComPortList)
@@ -35,7 +35,7 @@ Public Class Samp
         End If
 
         'Is there any board selected on PCI Bus?
-        ListValue = GetBoardId(0, 0)
+        ListValue = rsportui.GetBoardId(0, 0)
         ' 255 must be tested before the greater-than-zero branch, or it would be read as a count.
         If (ListValue = 255) Then 'No select board dialog
             sel.ShowDialog()
@@ -43,7 +43,7 @@ Public Class Samp
             ' Fill combo2 with supported list of board ID
             BoardList = New String(" "c, ListValue)
             ReDim BoardListByte(ListValue)
-            GetBoardId(BoardList, ListValue)
+            rsportui.GetBoardId(BoardList, ListValue)
             BoardListByte = System.Text.ASCIIEncoding.ASCII.GetBytes(BoardList)
             For ListCounter = 0 To (ListValue - 1)
                 ' The leading space from Str is kept, e.g. " 2"; Val reads it back when a board is
@@ -71,7 +71,7 @@ Public Class Samp
         CableNo = New String(" "c, 1)
         ReDim BoardIdByte((1))
         ReDim CableNoByte((1))
-        If (GetBoardIdCableNo(CCom.Text, BoardId, CableNo)) Then
+        If (rsportui.GetBoardIdCableNo(CCom.Text, BoardId, CableNo)) Then
             BoardIdByte = System.Text.ASCIIEncoding.ASCII.GetBytes(BoardId)
             CableNoByte = System.Text.ASCIIEncoding.ASCII.GetBytes(CableNo)
             LBoard.Text = "" & Str(BoardIdByte(0))
@@ -93,7 +93,7 @@ Public Class Samp
         BoardId = New String(Chr(0), 4)
         ReDim CableNoByte((4))
         BoardIdByte = Val(CBoard.Text)
-        If (GetCableNo(BoardIdByte, BoardId, 4)) Then
+        If (rsportui.GetCableNo(BoardIdByte, BoardId, 4)) Then
             CableNoByte = System.Text.ASCIIEncoding.ASCII.GetBytes(BoardId)
             ' A zero byte means no port in that slot, so its labels are hidden.
             If (CableNoByte(0) = 0) Then
