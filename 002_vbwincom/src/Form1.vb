@@ -46,6 +46,7 @@ Public Class Form1 'メインモニター
             Pic_Info.BackColor = Color.Gray
         End If
         ComDlg.ShowDialog()
+        Me.SerialPort1 = ComDlg.SerialPort1  'ポート設定のセット
     End Sub
     Private Sub IDB_TXDATA_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IDB_TXDATA.Click
         Dim txdata As String = Me.IDE_TXDATA.Text
@@ -53,7 +54,7 @@ Public Class Form1 'メインモニター
             MsgBox("No Connection.", vbCritical + vbOKOnly, "msg")
         Else ' 正常なら送信を実行する
             IDS_TXSIZE.Text = Len(txdata)
-            If IDS_TXSIZE.Text.Length = 0 Then Exit Sub
+            If txdata.Length = 0 Then Exit Sub
             Try 'データ送信
                 ' Every line is sent with CRLF appended.
                 SerialPort1.Write(txdata & vbCrLf)
