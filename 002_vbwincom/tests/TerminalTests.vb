@@ -33,15 +33,20 @@ Public Class TerminalTests
     ' shown meanwhile.
     Private Function Start(ByVal portName As String) As String
         terminal = New Form1
-        Using WhenShown(Function(shown) TypeOf shown Is Form2, Sub(shown) Choose(DirectCast(shown, Form2), portName))
+        Using Choosing(portName)
             Return MessageOf(AddressOf terminal.Show)
         End Using
     End Function
 
-    Private Sub Choose(ByVal settings As Form2, ByVal portName As String)
-        settings.IDC_PORTNAME.Text = portName
-        settings.IDOK.PerformClick()
-    End Sub
+    ' Until disposed, types portName into each Form2 shown and presses its OK.
+    Private Function Choosing(ByVal portName As String) As IDisposable
+        Return WhenShown(Function(shown) TypeOf shown Is Form2,
+                         Sub(shown)
+                             Dim settings = DirectCast(shown, Form2)
+                             settings.IDC_PORTNAME.Text = portName
+                             settings.IDOK.PerformClick()
+                         End Sub)
+    End Function
 
     Private Shared Sub WaitFor(ByVal done As Func(Of Boolean))
         Dim deadline As Date = Now.AddSeconds(5)
@@ -126,7 +131,7 @@ Public Class TerminalTests
     Public Sub Setting_ClosesThePort_AndConnectOpensTheOneChosenThere()
         Start(A)
         Dim first = terminal.SerialPort1
-        Using WhenShown(Function(shown) TypeOf shown Is Form2, Sub(shown) Choose(DirectCast(shown, Form2), B))
+        Using Choosing(B)
             terminal.IDB_SETTING.PerformClick()
         End Using
         Assert.False(first.IsOpen)
