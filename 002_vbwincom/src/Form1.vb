@@ -87,9 +87,10 @@ Public Class Form1 'メインモニター
         Catch ex As Exception
             str = ex.Message
         End Try
-        ' DataReceived is raised on a worker thread, so the label update is passed to the UI
-        ' thread through Invoke. A read error message is shown as if it were received text.
-        Me.IDS_RXDATA.Invoke(my, New [Object]() {[str]})
+        ' DataReceived is raised on a worker thread, so the label update is posted to the UI
+        ' thread through BeginInvoke, which does not wait for it: a Close on the UI thread can't
+        ' deadlock with it. A read error message is shown as if it were received text.
+        Me.IDS_RXDATA.BeginInvoke(my, New [Object]() {[str]})
     End Sub
 
     '------------------------------------------------------------
