@@ -20,7 +20,7 @@ Partial Class Form1
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.IIDB_CONNECT = New System.Windows.Forms.Button
+        Me.IDB_CONNECT = New System.Windows.Forms.Button
         Me.IDB_DISCONNECT = New System.Windows.Forms.Button
         Me.IDCANCEL = New System.Windows.Forms.Button
         Me.IDB_SETTING = New System.Windows.Forms.Button
@@ -37,14 +37,14 @@ Partial Class Form1
         CType(Me.Pic_Info, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
-        'IIDB_CONNECT
+        'IDB_CONNECT
         '
-        Me.IIDB_CONNECT.Location = New System.Drawing.Point(13, 167)
-        Me.IIDB_CONNECT.Name = "IIDB_CONNECT"
-        Me.IIDB_CONNECT.Size = New System.Drawing.Size(63, 23)
-        Me.IIDB_CONNECT.TabIndex = 0
-        Me.IIDB_CONNECT.Text = "Connect"
-        Me.IIDB_CONNECT.UseVisualStyleBackColor = True
+        Me.IDB_CONNECT.Location = New System.Drawing.Point(13, 167)
+        Me.IDB_CONNECT.Name = "IDB_CONNECT"
+        Me.IDB_CONNECT.Size = New System.Drawing.Size(63, 23)
+        Me.IDB_CONNECT.TabIndex = 0
+        Me.IDB_CONNECT.Text = "Connect"
+        Me.IDB_CONNECT.UseVisualStyleBackColor = True
         '
         'IDB_DISCONNECT
         '
@@ -165,7 +165,7 @@ Partial Class Form1
         Me.Controls.Add(Me.IDB_SETTING)
         Me.Controls.Add(Me.IDCANCEL)
         Me.Controls.Add(Me.IDB_DISCONNECT)
-        Me.Controls.Add(Me.IIDB_CONNECT)
+        Me.Controls.Add(Me.IDB_CONNECT)
         Me.Name = "Form1"
         Me.Text = "Terminal"
         CType(Me.Pic_Info, System.ComponentModel.ISupportInitialize).EndInit()
@@ -173,7 +173,7 @@ Partial Class Form1
         Me.PerformLayout()
 
     End Sub
-    Friend WithEvents IIDB_CONNECT As System.Windows.Forms.Button
+    Friend WithEvents IDB_CONNECT As System.Windows.Forms.Button
     Friend WithEvents IDB_DISCONNECT As System.Windows.Forms.Button
     Friend WithEvents IDCANCEL As System.Windows.Forms.Button
     Friend WithEvents IDB_SETTING As System.Windows.Forms.Button

@@ -15,7 +15,7 @@ Public Class Form1 'メインモニター
         PortOpenProc()
 
     End Sub
-    Private Sub IDB_CONNECT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IIDB_CONNECT.Click
+    Private Sub IDB_CONNECT_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles IDB_CONNECT.Click
         IDS_STATUS.Text = ""
         ' The marker color doubles as the connection state: Blue means PortOpenProc opened the
         ' port.

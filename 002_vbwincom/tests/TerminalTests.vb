@@ -91,7 +91,7 @@ Public Class TerminalTests
     <Fact>
     Public Sub Connect_WhenOpen_SaysConnectionExist()
         Start(A)
-        Assert.Equal("Connection exist.", MessageOf(AddressOf terminal.IIDB_CONNECT.PerformClick))
+        Assert.Equal("Connection exist.", MessageOf(AddressOf terminal.IDB_CONNECT.PerformClick))
         Assert.True(terminal.SerialPort1.IsOpen)
     End Sub
 
@@ -136,7 +136,7 @@ Public Class TerminalTests
         End Using
         Assert.False(first.IsOpen)
         Assert.Equal(Color.Gray, terminal.Pic_Info.BackColor)
-        terminal.IIDB_CONNECT.PerformClick()
+        terminal.IDB_CONNECT.PerformClick()
         Assert.Equal(B, terminal.SerialPort1.PortName)
         Assert.True(terminal.SerialPort1.IsOpen)
         Assert.Equal(Color.Blue, terminal.Pic_Info.BackColor)
