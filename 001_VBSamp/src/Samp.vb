@@ -69,12 +69,12 @@ Public Class Samp
 
         BoardId = New String(" "c, 1)
         CableNo = New String(" "c, 1)
-        ReDim BoardIdByte((1))
-        ReDim CableNoByte((1))
+        ReDim BoardIdByte(1)
+        ReDim CableNoByte(1)
         If (rsportui.GetBoardIdCableNo(CCom.Text, BoardId, CableNo)) Then
             BoardIdByte = System.Text.ASCIIEncoding.ASCII.GetBytes(BoardId)
             CableNoByte = System.Text.ASCIIEncoding.ASCII.GetBytes(CableNo)
-            LBoard.Text = "" & Str(BoardIdByte(0))
+            LBoard.Text = Str(BoardIdByte(0))
             LCable.Text = "Port" & Str(CableNoByte(0))
         Else
             LBoard.Text = ""
@@ -84,17 +84,16 @@ Public Class Samp
 
     'Return all COM ports of the selected board
     Private Sub CBoard_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBoard.SelectedIndexChanged
-        Dim BoardId As String
-        Dim CableNo As String
+        Dim ComPort As String
         Dim BoardIdByte As Byte
         Dim CableNoByte As Byte()
 
         ' Zero-filled so an unwritten slot reads as 0.
-        BoardId = New String(Chr(0), 4)
-        ReDim CableNoByte((4))
+        ComPort = New String(Chr(0), 4)
+        ReDim CableNoByte(4)
         BoardIdByte = Val(CBoard.Text)
-        If (rsportui.GetCableNo(BoardIdByte, BoardId, 4)) Then
-            CableNoByte = System.Text.ASCIIEncoding.ASCII.GetBytes(BoardId)
+        If (rsportui.GetCableNo(BoardIdByte, ComPort, 4)) Then
+            CableNoByte = System.Text.ASCIIEncoding.ASCII.GetBytes(ComPort)
             ' A zero byte means no port in that slot, so its labels are hidden.
             If (CableNoByte(0) = 0) Then
                 LPort1.Hide()
